@@ -24,7 +24,7 @@ Partial Module Module1
         '
         Dim i, j, k, l, kk, mm As Integer
         Dim numerator, denom, m, omega, vara, varesth As Double
-        ReDim parato(nzp, nzp)
+        ReDim parato(Math.Max(nzp, 2), nzp)
         ReDim ap(3, nyrs)
         ' At order 1, the single coefficient equals the lag-1 autocorrelation.
         parato(0, 0) = autocor(1)
@@ -38,7 +38,7 @@ Partial Module Module1
                     l = i + 1 - kk
                     numerator = numerator - parato(j - 1, kk - 1) * autocor(l - 1)
                     mm = kk + 1
-                    denom = denom + parato(j - 1, kk - 1) * autocor(mm - 1)
+                    denom = denom - parato(j - 1, kk - 1) * autocor(mm - 1)
                 Next kk
                 parato(i - 1, i - 1) = numerator / denom
                 For kk = 1 To j
