@@ -2,7 +2,7 @@
 Public Class Form1Tests
 
     Private Function OpenForm(ByVal numbers As String) As Form1
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "series.txt")
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "WindowsApp1.Tests.txt")
         IO.File.WriteAllText(path, numbers)
         Dim form As New Form1()
         form.Show()
@@ -23,7 +23,7 @@ Public Class Form1Tests
             Assert.Equal(New Double() {1, 2, 3, 4.5, 5}, x)
             Assert.Equal(New Double() {1, 2, 3, 4, 5}, xi)
             Assert.Equal(1, DataFileOpened)
-            Assert.Equal("series.txt   nx = 5", form.LabelFile.Text)
+            Assert.Equal("WindowsApp1.Tests.txt   nx = 5", form.LabelFile.Text)
         End Using
     End Sub
 
