@@ -38,7 +38,7 @@ Public Class Form1
     ''' ACF writes the moments and autocorrelations of the series, PACF the autocorrelations and
     ''' partial autocorrelations with their standard errors and t-ratios.
     ''' </summary>
-    Private Sub ButtonACF_Click(sender As Object, e As EventArgs) Handles ButtonACF.Click, ButtonPACF.Click
+    Private Sub ButtonACFPACF_Click(sender As Object, e As EventArgs) Handles ButtonACF.Click, ButtonPACF.Click
         Dim nacm As Integer = CInt(TextBoxMaxLag.Text)
         ' pacfn reads a(1) even when na is 0.
         Dim a(Math.Max(nacm, 1)) As Double
