@@ -39,6 +39,11 @@ Module Module1
                 If (xxi(i) > xmax) Then xmax = xxi(i)
                 If (xxi(i) < xmin) Then xmin = xxi(i)
             Next i
+            ' A single point has no range, so it is centred in limits one either side of it.
+            If xmax = xmin Then
+                xmin = xmin - 1
+                xmax = xmax + 1
+            End If
         End If
         If GraphLimitsOptionx = 1 Then
             xmax = xmax1
@@ -52,6 +57,11 @@ Module Module1
                 If (xx(i) > ymax) Then ymax = xx(i)
                 If (xx(i) < ymin) Then ymin = xx(i)
             Next i
+            ' A series whose values are all equal is drawn across the middle.
+            If ymax = ymin Then
+                ymin = ymin - 1
+                ymax = ymax + 1
+            End If
         End If
         If GraphLimitsOptiony = 1 Then
             ymin = ymin1

@@ -35,6 +35,13 @@ Public Class Form1Tests
             Assert.True(Drawn(form, 0.5, 0.5))
             Assert.False(Drawn(form, 0.3, 0.6))
         End Using
+        ' A series of equal values, or of one value, is drawn across the middle.
+        For Each numbers As String In {"2 2 2", "7"}
+            Using form As Form1 = OpenForm(numbers)
+                form.ButtonGraph.PerformClick()
+                Assert.True(Drawn(form, 0.25, 0.5))
+            End Using
+        Next numbers
     End Sub
 
     <Fact>
