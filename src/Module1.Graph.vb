@@ -22,8 +22,8 @@ Module Module1
 
         Dim xmax, xmin, ymax, ymin As Double
         Dim t, i As Integer
-        Dim XTTopPrev, XTBottomPrev As Integer
-        Dim XTTop, XTBottom As Integer
+        Dim XTo, YTo As Integer
+        Dim XFrom, YFrom As Integer
         '
         'First find max and min
         '
@@ -68,18 +68,18 @@ Module Module1
             ymax = ymax1
         End If
 
-        XTTopPrev = 0
+        XTo = 0
         ' The first segment starts at the left edge, at the height of xx(0), and runs to the first
         ' point.
-        XTBottomPrev = CInt(((xx(0) - ymin) / (ymax - ymin) * iPB1H))
+        YTo = CInt((xx(0) - ymin) / (ymax - ymin) * iPB1H)
         For t = 0 To nobs - 1
-            XTTop = XTTopPrev
-            XTBottom = XTBottomPrev
-            XTTopPrev = CInt(((xxi(t) - xmin) / (xmax - xmin) * iPB1W))
-            XTBottomPrev = CInt(((xx(t) - ymin) / (ymax - ymin) * iPB1H))
+            XFrom = XTo
+            YFrom = YTo
+            XTo = CInt((xxi(t) - xmin) / (xmax - xmin) * iPB1W)
+            YTo = CInt((xx(t) - ymin) / (ymax - ymin) * iPB1H)
             ' Pixel rows grow downward, so heights are subtracted from iPB1H. For height 200 with
             ' limits 0 to 10, a value of 2.5 maps to 50 and is drawn at row 150.
-            G.DrawLine(pn, XTTop, iPB1H - XTBottom, XTTopPrev, iPB1H - XTBottomPrev)
+            G.DrawLine(pn, XFrom, iPB1H - YFrom, XTo, iPB1H - YTo)
         Next t
         pn.Dispose()
         Exit Sub
