@@ -82,7 +82,6 @@ Module Module1
             G.DrawLine(pn, XFrom, iPB1H - YFrom, XTo, iPB1H - YTo)
         Next t
         pn.Dispose()
-        Exit Sub
     End Sub
 
 End Module
