@@ -22,7 +22,7 @@ Partial Module Module1
         '   row 1 holds std err., row 2 holds the t-ratio for test
         '     of being 0
         '
-        Dim i, j, k, l, kk, mm As Integer
+        Dim i, j, k, kk As Integer
         Dim numerator, denom, m, omega, vara, varesth As Double
         ReDim parato(Math.Max(nzp, 2), nzp)
         ReDim ap(3, nyrs)
@@ -31,19 +31,15 @@ Partial Module Module1
         If nzp > 1 Then
             For i = 2 To nzp
                 j = i - 1
-                k = i + 1
-                numerator = autocor(k - 1)
+                numerator = autocor(i)
                 denom = 1.0
                 For kk = 1 To j
-                    l = i + 1 - kk
-                    numerator = numerator - parato(j - 1, kk - 1) * autocor(l - 1)
-                    mm = kk + 1
-                    denom = denom - parato(j - 1, kk - 1) * autocor(mm - 1)
+                    numerator = numerator - parato(j - 1, kk - 1) * autocor(i - kk)
+                    denom = denom - parato(j - 1, kk - 1) * autocor(kk)
                 Next kk
                 parato(i - 1, i - 1) = numerator / denom
                 For kk = 1 To j
-                    l = j - kk + 1
-                    parato(i - 1, kk - 1) = parato(j - 1, kk - 1) - parato((i - 1), (i - 1)) * parato((j - 1), (l - 1))
+                    parato(i - 1, kk - 1) = parato(j - 1, kk - 1) - parato(i - 1, i - 1) * parato(j - 1, j - kk)
                 Next kk
             Next i
         End If
@@ -65,16 +61,14 @@ Partial Module Module1
         End If
         If nz > 0 Then
             For i = 1 To nz
-                j = i + 1
-                ap(0, i - 1) = autocor(j - 1)
+                ap(0, i - 1) = autocor(i)
                 k = i - 1
                 If k > 0 Then
                     omega = 1.0
                     For kk = 1 To k
-                        l = kk + 1
                         ' The variance factor is 1 plus twice the squared autocorrelations below
                         ' lag i. For i = 2 with r1 = 0.5, omega = 1.5.
-                        omega = omega + 2.0 * autocor(l - 1) * autocor(l - 1)
+                        omega = omega + 2.0 * autocor(kk) * autocor(kk)
                     Next kk
                     vara = omega / nobs
                     ap(1, i - 1) = Math.Sqrt(vara)
