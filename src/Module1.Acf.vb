@@ -13,7 +13,6 @@ Partial Module Module1
         Dim vterm As Double
         Dim tm As Integer
         Dim co As Double
-        Dim nm As Integer
         Dim k As Integer
         Dim ip As Integer
         Dim nmk As Integer
@@ -88,7 +87,6 @@ Partial Module Module1
                 co = co + (x(l - 1) - mean) * (x(ip - 1) - mean)
             Next l
 
-            nm = nx - k - 1
             nmk = nx - 1
             ' Both this and var divide by nx-1, so a(k) equals the lagged product sum over the sum
             ' of squared deviations.
